@@ -3,8 +3,16 @@ Module Module1
     ''' Shared by the forms; while Nothing, the zone dialog shows no zones.
     ''' </summary>
     Public listcFichier As List(Of cFichier)
+    ''' <summary>
+    ''' Appends a dated line to the log in c:\local. The first call comes before Form1_Load creates
+    ''' that folder, so a failed write is ignored.
+    ''' </summary>
     Public Sub EcritureLog(ByVal str As String)
+        Try
+            System.IO.File.AppendAllText(System.IO.Path.Combine("c:\local", "SuiviVelmetraJalrevik.log"), Now & vbTab & str & vbCrLf)
+        Catch ex As Exception
 
+        End Try
     End Sub
     ''' <summary>
     ''' Gives a grid the common look: no user-added or deleted rows, and alternating white and light
