@@ -851,7 +851,7 @@ Public Class FPrincipal
             hauteur += f.GetHeight
             e.Graphics.DrawString(ilistBodyCam.lbl_Palette_Camion.Text, f, Brushes.Black, iPosVoletPal, hauteur)
             e.Graphics.DrawString("DT: " & CInt(ilistBodyCam.lbl_Dormant_Pvc.Tag) + CInt(ilistBodyCam.lbl_Dormant_Alu.Tag), f, Brushes.Black, iPosVoletVrac, hauteur)
-            e.Graphics.DrawString("VR:" & CInt(Me.lbl_Volet.Tag), f, Brushes.Black, iPosBois, hauteur)
+            e.Graphics.DrawString("VR:" & CInt(ilistBodyCam.lbl_Volet.Tag), f, Brushes.Black, iPosBois, hauteur)
 
             e.Graphics.DrawString(ilistBodyCam.lbl_Dormant_LgMaxDormant.Text, f, Brushes.Black, iPosJour, hauteur)
             e.Graphics.DrawString("Bois:" & CInt(ilistBodyCam.lbl_Bois.Tag), f, Brushes.Black, iPosPor, hauteur)
