@@ -22,10 +22,10 @@ Public Class OutlookMailItem
     Public ReadOnly Property Attachments As New OutlookAttachments
 
     Public Sub Display(ByVal Modal As Boolean)
-        Console.WriteLine("À: " & [To])
+        Console.WriteLine("A: " & [To])
         Console.WriteLine("Cc: " & CC)
         Console.WriteLine("Objet: " & Subject)
-        Console.WriteLine("Pièces jointes: " & String.Join("; ", Attachments.Chemins))
+        Console.WriteLine("Pieces jointes: " & String.Join("; ", Attachments.Chemins))
         Console.WriteLine(Body)
     End Sub
 End Class

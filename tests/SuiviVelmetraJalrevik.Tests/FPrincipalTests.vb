@@ -64,6 +64,8 @@ Public Class FPrincipalTests
 
     <Fact>
     Public Sub Journal_DebutEtFinDansLOrdre()
+        ' As after an earlier start: the first message is written before Form1_Load makes the folder.
+        System.IO.Directory.CreateDirectory("c:\local")
         Dim journal As String = System.IO.Path.Combine("c:\local", "SuiviVelmetraJalrevik.log")
         Dim avant As Integer = If(System.IO.File.Exists(journal), System.IO.File.ReadAllLines(journal).Length, 0)
         Dim f As FPrincipal = Demarrer()
