@@ -4,13 +4,9 @@
 ''' </summary>
 Public Class FNomCamion
     Dim UC As UserControl1
-    Dim frm As FPrincipal
-    Dim idcamion As Integer
     Dim bNouveauCamion As Boolean
     Sub New(_UC As UserControl1, _frm As FPrincipal, _idcamion As Integer, _bNouveauCamion As Boolean)
         UC = _UC
-        frm = _frm
-        idcamion = _idcamion
         bNouveauCamion = _bNouveauCamion
         ' This call is required by the designer.
         InitializeComponent()
