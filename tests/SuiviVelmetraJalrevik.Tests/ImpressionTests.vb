@@ -1,5 +1,3 @@
-Imports System.Text.RegularExpressions
-
 Public Class ImpressionTests
     ''' <summary>
     ''' Runs a print button, answers its dialog with the default printer, the PDF printer set up by
