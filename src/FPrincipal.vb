@@ -811,11 +811,13 @@ Public Class FPrincipal
 
         ' The loop variable is the form field. When a truck does not fit, the next PrintPage call
         ' resumes at that same truck. btn_Impression_Click resets it to 0 before printing.
+        Dim iPremierCamion As Integer = iTabControleEnCours
         For iTabControleEnCours = iTabControleEnCours To ilistClassementAffichage.Count - 1
             Dim ilistBodyCam As UserControl1 = ilistClassementAffichage(iTabControleEnCours).uc
             ' A truck is printed whole or moved to the next page. It needs three bold lines plus
-            ' two regular lines per delivery, and 100 units are kept free at the bottom.
-            If e.PageBounds.Height - 100 < hauteur + f.GetHeight * 3 + 2 * f2.GetHeight * ilistBodyCam.DGV_Listing.RowCount Then
+            ' two regular lines per delivery, and 100 units are kept free at the bottom. The first
+            ' truck of a page is printed even when it is taller than the page, and cut at its bottom.
+            If iTabControleEnCours > iPremierCamion And e.PageBounds.Height - 100 < hauteur + f.GetHeight * 3 + 2 * f2.GetHeight * ilistBodyCam.DGV_Listing.RowCount Then
                 e.HasMorePages = True
                 bSaut = True
                 Exit For
@@ -1009,10 +1011,12 @@ Public Class FPrincipal
 
         ' This uses the same resume scheme as the truck print, with iTabFichier as a second cursor
         ' inside the zone. Button1_Click resets both cursors before printing.
+        Dim iPremiereZone As Integer = iTabControleEnCours
         For iTabControleEnCours = iTabControleEnCours To ilistClassementInitial.Count - 1
             'Si on atteind le bas du papier on compte 2 ligne surtout pour l'impression des info de livraison
-
-            If hauteur + f.GetHeight + f2.GetHeight * (ilistClassementInitial(iTabControleEnCours).ColLiv.Count + 1) >= e.PageBounds.Height Then
+            ' The first zone of a page stays on it, since the check before each delivery below
+            ' carries the rest of a zone too long for one page over to the next.
+            If iTabControleEnCours > iPremiereZone And hauteur + f.GetHeight + f2.GetHeight * (ilistClassementInitial(iTabControleEnCours).ColLiv.Count + 1) >= e.PageBounds.Height Then
                 e.HasMorePages = True
                 Exit Sub
             End If
