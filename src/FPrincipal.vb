@@ -726,7 +726,7 @@ Public Class FPrincipal
     ''' <summary>
     ''' Rebuilds the zone list: "Tout", "Tout Camion", then each distinct unassigned
     ''' (ZoneRegroupement, ZoneLiv) pair, ordered by both. Outside "Tout" mode only the selected
-    ''' truck's zones are listed, so a tab must be selected.
+    ''' truck's zones are listed, none while no tab is selected.
     ''' </summary>
     Public Sub AffichageListingSecteur()
         If IsNothing(listcFichier) Then
@@ -740,8 +740,11 @@ Public Class FPrincipal
                 DGV_ListingSecteurAffichage.Rows.Add(oFichier.ZoneRegroupement, oFichier.ZoneLiv)
             Next
         Else
-            Dim ouc As UserControl1 = TC_Affichage_UC.TabPages(TC_Affichage_UC.SelectedIndex).Controls(0)
-            Dim ss As String = ouc.lbl_Zone.Text
+            Dim ss As String = ""
+            If TC_Affichage_UC.SelectedIndex <> -1 Then
+                Dim ouc As UserControl1 = TC_Affichage_UC.TabPages(TC_Affichage_UC.SelectedIndex).Controls(0)
+                ss = ouc.lbl_Zone.Text
+            End If
             Dim slistSecteur = Split(ss, vbCrLf)
             For Each oFichier In listcFichier.Where(Function(p) p.Id_Camion = -1).ToList
                 oFichier.bAff = False

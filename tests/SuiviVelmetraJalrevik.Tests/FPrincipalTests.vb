@@ -41,6 +41,9 @@ Public Class FPrincipalTests
         Choisir(f, "Tout")
         Assert.Equal(4, f.DGV_ListingLieuLivraison.RowCount)
         Assert.Equal("Palette Pvc: 5", f.lbl_Palette_Pvc.Text)
+        ' With no truck yet, "Tout Camion" lists nothing.
+        Choisir(f, "Tout Camion")
+        Assert.Equal(0, f.DGV_ListingLieuLivraison.RowCount)
         f.Dispose()
     End Sub
 
