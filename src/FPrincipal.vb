@@ -355,6 +355,14 @@ Public Class FPrincipal
         EcritureLog("AffichageOrigine: Debut affichage detail")
         AffichageListingSecteur()
         DGV_ListingLieuLivraison.Rows.Clear()
+        ' Affichage_Ligne adds each row to the totals, so they start again from 0 as in filtrer.
+        lbl_Volet.Tag = 0
+        lbl_Palette_Pvc.Tag = 0
+        lbl_Dormant_Pvc.Tag = 0
+        lbl_Palette_Alu.Tag = 0
+        lbl_Dormant_Alu.Tag = 0
+        lbl_Bois1.Tag = 0
+        lbl_Por.Tag = 0
         For Each oFichier As cFichier In listcFichier
             Affichage_Ligne(oFichier)
         Next

@@ -28,6 +28,11 @@ Public Class FPrincipalTests
         Assert.Equal("Chassis Bois: 1", f.lbl_Bois1.Text)
         Assert.Equal("Portail: 3", f.lbl_Por.Text)
         Assert.Equal({"Tout", "Tout Camion", "12.3", "12.7", "30.1"}, f.DGV_ListingSecteurAffichage.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)))
+        ' A second file adds its deliveries, and the totals count each listed row once.
+        LireExport(f)
+        Assert.Equal(8, f.DGV_ListingLieuLivraison.RowCount)
+        Assert.Equal("Palette Pvc: 10", f.lbl_Palette_Pvc.Text)
+        Assert.Equal("Volet: 50", f.lbl_Volet.Text)
         f.Dispose()
     End Sub
 
