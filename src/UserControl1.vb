@@ -78,6 +78,8 @@ Public Class UserControl1
 
         If (e.Effect = DragDropEffects.Move) Then
             Dim rowToMove As DataGridViewRow = CType(e.Data.GetData(GetType(DataGridViewRow)), DataGridViewRow)
+            ' Only a row of this grid is moved: a file, a text or another truck's row changes nothing.
+            If rowToMove Is Nothing OrElse rowToMove.DataGridView IsNot DGV_Listing Then Exit Sub
 
 
             If rowToMove.Index = -1 Then
@@ -307,7 +309,9 @@ Public Class UserControl1
         lbl_Dormant_Alu.Tag = 0
         lbl_Dormant_Alu.Text = "Dormant Alu: " & lbl_Dormant_Alu.Tag
         lbl_Bois.Tag = 0
+        lbl_Bois.Text = "Bois: " & lbl_Bois.Tag
         lbl_Por.Tag = 0
+        lbl_Por.Text = "Por: " & lbl_Por.Tag
         lbl_Volet.Tag = 0
         lbl_Volet.Text = "Volet: " & lbl_Volet.Tag
         lbl_VoletRecap.Text = ""

@@ -83,7 +83,8 @@ Public Class CamionTests
     Public Sub Deposer_OrdreSuitLaGrille()
         Dim f As FPrincipal = Demarrer()
         LireExport(f)
-        Dim uc As UserControl1 = DeuxCamions(f)(0)
+        Dim camions As UserControl1() = DeuxCamions(f)
+        Dim uc As UserControl1 = camions(0)
         Dim depart As Rectangle = uc.DGV_Listing.GetRowDisplayRectangle(0, False)
         Dim arrivee As Rectangle = uc.DGV_Listing.GetRowDisplayRectangle(1, False)
         Clic(uc, "DGV_Listing_MouseDown", New MouseEventArgs(MouseButtons.Left, 1, depart.X + 20, depart.Y + 5, 0))
@@ -93,6 +94,12 @@ Public Class CamionTests
         ' The order survives a redraw.
         uc.Affichage()
         Assert.Equal({"C002 DUPONT", "C001 MARTIN BATIMENT"}, Clients(uc.DGV_Listing))
+        ' A text, or a row of the other truck, dropped on the grid changes nothing.
+        For Each donnees As DataObject In {New DataObject("texte"), New DataObject(camions(1).DGV_Listing.Rows(0))}
+            Clic(uc, "DGV_Listing_DragDrop", New DragEventArgs(donnees, 0, point.X, point.Y, DragDropEffects.Move, DragDropEffects.Move))
+        Next
+        Assert.Equal({"C002 DUPONT", "C001 MARTIN BATIMENT"}, Clients(uc.DGV_Listing))
+        Assert.Equal({"C003 LEROY MENUISERIE", "C004 BERNARD"}, Clients(camions(1).DGV_Listing))
         f.Dispose()
     End Sub
 
@@ -107,6 +114,9 @@ Public Class CamionTests
         uc.DGV_Listing.Rows(0).Selected = True
         Clic(uc, "SupprimerToolStripMenuItem_Click")
         Assert.Equal(0, uc.DGV_Listing.RowCount)
+        ' The empty truck's totals are back to 0: DUPONT's gate is gone.
+        Assert.Equal("Bois: 0", uc.lbl_Bois.Text)
+        Assert.Equal("Por: 0", uc.lbl_Por.Text)
         ' Both are back in the listing, with the other truck's deliveries still out of it.
         Assert.Equal({"DUPONT", "MARTIN BATIMENT"}, Clients(f.DGV_ListingLieuLivraison))
         f.Dispose()
