@@ -216,6 +216,8 @@ Public Class FPrincipal
                 Dim ofichier As cFichier = listcFichier.Where(Function(p) p.IndiceLivraison = CInt(OrowG.Cells(DGVTBC_DGV_ListingLieuLivraison_IndiceLivraison.Index).Value)).First
                 ' The truck is identified by its tab index.
                 ofichier.Id_Camion = TC_Affichage_UC.SelectedIndex
+                ' As with a double-click, the current row count puts it after the truck's deliveries.
+                ofichier.iOrdre = CType(TC_Affichage_UC.TabPages(TC_Affichage_UC.SelectedIndex).Controls(0), UserControl1).DGV_Listing.RowCount
             Next
 
             Dim ouc As UserControl1 = TC_Affichage_UC.TabPages(TC_Affichage_UC.SelectedIndex).Controls(0)
@@ -308,6 +310,7 @@ Public Class FPrincipal
     End Sub
 
     Private Sub DGV_ListingLieuLivraison_CellMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGV_ListingLieuLivraison.CellMouseDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         EcritureLog("DGV_ListingLieuLivraison_CellMouseDoubleClick: Ajout livraison a un camion")
         If TC_Affichage_UC.Controls.Count > 0 Then
             EcritureLog(vbTab & DGV_ListingLieuLivraison.Rows(e.RowIndex).Cells(DGVTBC_DGV_ListingLieuLivraison_NomClient.Index).Value)

@@ -62,12 +62,16 @@ Public Class CamionTests
         Dim f As FPrincipal = Demarrer()
         LireExport(f)
         Dim uc As UserControl1 = NouveauCamion(f, "Camion A", "12.3", "12.7")
+        ' A double-click on the header row assigns nothing.
+        Clic(f, "DGV_ListingLieuLivraison_CellMouseDoubleClick", New DataGridViewCellMouseEventArgs(1, -1, 1, 1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0)))
+        Assert.Equal(0, uc.DGV_Listing.RowCount)
         DoubleClic(f, "DGV_ListingLieuLivraison_CellMouseDoubleClick", f.DGV_ListingLieuLivraison, "MARTIN")
         Assert.Equal({"C001 MARTIN BATIMENT"}, Clients(uc.DGV_Listing))
         Assert.Equal({"DUPONT"}, Clients(f.DGV_ListingLieuLivraison))
         f.DGV_ListingLieuLivraison.Rows(0).Selected = True
         Clic(f, "TSMI_Ajouter_Click")
-        Assert.Equal(2, uc.DGV_Listing.RowCount)
+        ' Added after the truck's delivery, as a double-click does.
+        Assert.Equal({"C001 MARTIN BATIMENT", "C002 DUPONT"}, Clients(uc.DGV_Listing))
         Assert.Equal(0, f.DGV_ListingLieuLivraison.RowCount)
         ' Totals: 3 PVC and 3 alu pallets and one of the 23 shutters, whose 4 left make 2 loose.
         Assert.Equal("Pal: 7", uc.lbl_Palette_Camion.Text)
