@@ -211,16 +211,16 @@ Public Class FPrincipal
     Private Sub TSMI_Ajouter_Click(sender As Object, e As EventArgs) Handles TSMI_Ajouter.Click
         EcritureLog("TSMI_Ajouter_Click: Tentative ajout livraison à un camion")
         If TC_Affichage_UC.Controls.Count > 0 Then
+            Dim ouc As UserControl1 = TC_Affichage_UC.TabPages(TC_Affichage_UC.SelectedIndex).Controls(0)
             For Each OrowG As DataGridViewRow In DGV_ListingLieuLivraison.SelectedRows
                 ' Rows are built from listcFichier, so a match on IndiceLivraison exists.
                 Dim ofichier As cFichier = listcFichier.Where(Function(p) p.IndiceLivraison = CInt(OrowG.Cells(DGVTBC_DGV_ListingLieuLivraison_IndiceLivraison.Index).Value)).First
                 ' The truck is identified by its tab index.
                 ofichier.Id_Camion = TC_Affichage_UC.SelectedIndex
                 ' As with a double-click, the current row count puts it after the truck's deliveries.
-                ofichier.iOrdre = CType(TC_Affichage_UC.TabPages(TC_Affichage_UC.SelectedIndex).Controls(0), UserControl1).DGV_Listing.RowCount
+                ofichier.iOrdre = ouc.DGV_Listing.RowCount
             Next
 
-            Dim ouc As UserControl1 = TC_Affichage_UC.TabPages(TC_Affichage_UC.SelectedIndex).Controls(0)
             ouc.Affichage()
             AffichageListingSecteur()
             filtrer()
