@@ -39,8 +39,8 @@ Partial Class UserControl1
         Me.DGV_Listing_NomClient = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DGV_Listing_Adresse = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DGV_Listing_TypeAdresse = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DGV_Lisitng_IndiceCamion = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DGV_Lisitng_IndiceLivraison = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGV_Listing_IndiceCamion = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DGV_Listing_IndiceLivraison = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DGV_Listing_Info = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DGV_Listing_SemaineLivraison = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DGV_Listing_PVC1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -123,7 +123,7 @@ Partial Class UserControl1
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.DGV_Listing.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DGV_Listing.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DGV_Listing_ZoneRegroupement_ZoneLiv, Me.DGV_Listing_NomClient, Me.DGV_Listing_Adresse, Me.DGV_Listing_TypeAdresse, Me.DGV_Lisitng_IndiceCamion, Me.DGV_Lisitng_IndiceLivraison, Me.DGV_Listing_Info, Me.DGV_Listing_SemaineLivraison, Me.DGV_Listing_PVC1, Me.DGV_Listing_RecapPvc, Me.DGV_Listing_ALU, Me.DGV_Listing_RecapAlu, Me.DGV_Listing_Volet, Me.DGV_Listing_Bois1, Me.DGV_Listing_Por, Me.DGV_Listing_LgMaxDormant})
+        Me.DGV_Listing.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DGV_Listing_ZoneRegroupement_ZoneLiv, Me.DGV_Listing_NomClient, Me.DGV_Listing_Adresse, Me.DGV_Listing_TypeAdresse, Me.DGV_Listing_IndiceCamion, Me.DGV_Listing_IndiceLivraison, Me.DGV_Listing_Info, Me.DGV_Listing_SemaineLivraison, Me.DGV_Listing_PVC1, Me.DGV_Listing_RecapPvc, Me.DGV_Listing_ALU, Me.DGV_Listing_RecapAlu, Me.DGV_Listing_Volet, Me.DGV_Listing_Bois1, Me.DGV_Listing_Por, Me.DGV_Listing_LgMaxDormant})
         Me.DGV_Listing.ContextMenuStrip = Me.ContextMenuStrip1
         Me.DGV_Listing.Location = New System.Drawing.Point(137, 105)
         Me.DGV_Listing.Name = "DGV_Listing"
@@ -174,23 +174,23 @@ Partial Class UserControl1
         Me.DGV_Listing_TypeAdresse.ReadOnly = True
         Me.DGV_Listing_TypeAdresse.Width = 94
         '
-        'DGV_Lisitng_IndiceCamion
+        'DGV_Listing_IndiceCamion
         '
-        Me.DGV_Lisitng_IndiceCamion.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
-        Me.DGV_Lisitng_IndiceCamion.DataPropertyName = "IndiceCamion"
-        Me.DGV_Lisitng_IndiceCamion.HeaderText = "IndiceCamion"
-        Me.DGV_Lisitng_IndiceCamion.Name = "DGV_Lisitng_IndiceCamion"
-        Me.DGV_Lisitng_IndiceCamion.ReadOnly = True
-        Me.DGV_Lisitng_IndiceCamion.Visible = False
+        Me.DGV_Listing_IndiceCamion.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.DGV_Listing_IndiceCamion.DataPropertyName = "IndiceCamion"
+        Me.DGV_Listing_IndiceCamion.HeaderText = "IndiceCamion"
+        Me.DGV_Listing_IndiceCamion.Name = "DGV_Listing_IndiceCamion"
+        Me.DGV_Listing_IndiceCamion.ReadOnly = True
+        Me.DGV_Listing_IndiceCamion.Visible = False
         '
-        'DGV_Lisitng_IndiceLivraison
+        'DGV_Listing_IndiceLivraison
         '
-        Me.DGV_Lisitng_IndiceLivraison.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
-        Me.DGV_Lisitng_IndiceLivraison.DataPropertyName = "IndiceLivraison"
-        Me.DGV_Lisitng_IndiceLivraison.HeaderText = "IndiceLivraison"
-        Me.DGV_Lisitng_IndiceLivraison.Name = "DGV_Lisitng_IndiceLivraison"
-        Me.DGV_Lisitng_IndiceLivraison.ReadOnly = True
-        Me.DGV_Lisitng_IndiceLivraison.Visible = False
+        Me.DGV_Listing_IndiceLivraison.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
+        Me.DGV_Listing_IndiceLivraison.DataPropertyName = "IndiceLivraison"
+        Me.DGV_Listing_IndiceLivraison.HeaderText = "IndiceLivraison"
+        Me.DGV_Listing_IndiceLivraison.Name = "DGV_Listing_IndiceLivraison"
+        Me.DGV_Listing_IndiceLivraison.ReadOnly = True
+        Me.DGV_Listing_IndiceLivraison.Visible = False
         '
         'DGV_Listing_Info
         '
@@ -523,8 +523,8 @@ Partial Class UserControl1
     Friend WithEvents DGV_Listing_NomClient As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DGV_Listing_Adresse As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DGV_Listing_TypeAdresse As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DGV_Lisitng_IndiceCamion As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents DGV_Lisitng_IndiceLivraison As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV_Listing_IndiceCamion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DGV_Listing_IndiceLivraison As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DGV_Listing_Info As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DGV_Listing_SemaineLivraison As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DGV_Listing_PVC1 As System.Windows.Forms.DataGridViewTextBoxColumn

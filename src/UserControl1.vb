@@ -143,7 +143,7 @@ Public Class UserControl1
 
         ' The delivery is found by the hidden IndiceLivraison column. First throws if no delivery
         ' matches.
-        Dim elt As cFichier = listcFichier.Where(Function(p) p.IndiceLivraison = CInt(DGV_Listing.Rows(e.RowIndex).Cells(DGV_Lisitng_IndiceLivraison.Index).Value)).First()
+        Dim elt As cFichier = listcFichier.Where(Function(p) p.IndiceLivraison = CInt(DGV_Listing.Rows(e.RowIndex).Cells(DGV_Listing_IndiceLivraison.Index).Value)).First()
         EcritureLog(vbTab & elt.NomClient)
         EcritureLog(vbTab & elt.IntituleAdresse)
         EcritureLog(vbTab & elt.Ville)
@@ -168,7 +168,7 @@ Public Class UserControl1
         EcritureLog("SupprimerToolStripMenuItem_Click: Debut suppression livraison")
 
         For Each SelRow As DataGridViewRow In DGV_Listing.SelectedRows
-            Dim elt As cFichier = listcFichier.Where(Function(p) p.IndiceLivraison = CInt(SelRow.Cells(DGV_Lisitng_IndiceLivraison.Index).Value)).First()
+            Dim elt As cFichier = listcFichier.Where(Function(p) p.IndiceLivraison = CInt(SelRow.Cells(DGV_Listing_IndiceLivraison.Index).Value)).First()
             elt.Id_Camion = -1
             EcritureLog(vbTab & "element:")
 
