@@ -60,7 +60,7 @@ Partial Class FPrincipal
         Me.btn_NouveauCamion = New System.Windows.Forms.Button()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.lbl_Por = New System.Windows.Forms.Label()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btn_ImpressionZone = New System.Windows.Forms.Button()
         Me.lbl_Bois1 = New System.Windows.Forms.Label()
         Me.lbl_Dormant_Alu = New System.Windows.Forms.Label()
         Me.lbl_Palette_Alu = New System.Windows.Forms.Label()
@@ -404,7 +404,7 @@ Partial Class FPrincipal
         'Panel2
         '
         Me.Panel2.Controls.Add(Me.lbl_Por)
-        Me.Panel2.Controls.Add(Me.Button1)
+        Me.Panel2.Controls.Add(Me.btn_ImpressionZone)
         Me.Panel2.Controls.Add(Me.lbl_Bois1)
         Me.Panel2.Controls.Add(Me.lbl_Dormant_Alu)
         Me.Panel2.Controls.Add(Me.lbl_Palette_Alu)
@@ -428,16 +428,16 @@ Partial Class FPrincipal
         Me.lbl_Por.TabIndex = 36
         Me.lbl_Por.Text = "Por"
         '
-        'Button1
+        'btn_ImpressionZone
         '
-        Me.Button1.BackgroundImage = My.Resources.Resources.Impression
-        Me.Button1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
-        Me.Button1.Location = New System.Drawing.Point(8, 10)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(65, 55)
-        Me.Button1.TabIndex = 35
-        Me.Button1.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btn_ImpressionZone.BackgroundImage = My.Resources.Resources.Impression
+        Me.btn_ImpressionZone.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.btn_ImpressionZone.Location = New System.Drawing.Point(8, 10)
+        Me.btn_ImpressionZone.Name = "btn_ImpressionZone"
+        Me.btn_ImpressionZone.Size = New System.Drawing.Size(65, 55)
+        Me.btn_ImpressionZone.TabIndex = 35
+        Me.btn_ImpressionZone.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btn_ImpressionZone.UseVisualStyleBackColor = True
         '
         'lbl_Bois1
         '
@@ -576,7 +576,7 @@ Partial Class FPrincipal
     Friend WithEvents DGVTBC_DGV_ListingLieuLivraison_LgMaxDormant As DataGridViewTextBoxColumn
     Friend WithEvents TC_Affichage_UC As TabControl
     Friend WithEvents lbl_Bois1 As Label
-    Friend WithEvents Button1 As Button
+    Friend WithEvents btn_ImpressionZone As Button
     Friend WithEvents DGV_ListingSecteurAffichage As DataGridView
     Friend WithEvents DGVTBC_DGV_ListingSecteurAffichage_ZoneRegroupement As DataGridViewTextBoxColumn
     Friend WithEvents DGVTBC_DGV_ListingSecteurAffichage_ZoneLiv As DataGridViewTextBoxColumn

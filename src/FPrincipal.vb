@@ -30,7 +30,7 @@ Public Class FPrincipal
     ''' One-based cursor on the delivery inside the current zone, used by PrintDocument2.
     ''' </summary>
     Private iTabFichier As Integer = 1
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FPrincipal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         EcritureLog("Démarage Programme")
         Try
             ' Errors are ignored here. The print button deletes a file in this folder.
@@ -290,7 +290,7 @@ Public Class FPrincipal
     ''' rows set the main filter; any other row only sets the zone filter and leaves the main one
     ''' unchanged.
     ''' </summary>
-    Private Sub DGV_ListingSecteurAffichage_MouseDown(sender As Object, e As MouseEventArgs) Handles DGV_ListingSecteurAffichage.MouseUp
+    Private Sub DGV_ListingSecteurAffichage_MouseUp(sender As Object, e As MouseEventArgs) Handles DGV_ListingSecteurAffichage.MouseUp
         EcritureLog("DGV_ListingSecteurAffichage_MouseDown: Démarage selection secteur")
         If DGV_ListingSecteurAffichage.SelectedRows.Count > 0 Then
             If DGV_ListingSecteurAffichage.SelectedRows(0).Cells(DGVTBC_DGV_ListingSecteurAffichage_ZoneLiv.Index).Value = "Tout" Then
@@ -967,7 +967,7 @@ Public Class FPrincipal
         EcritureLog("LectureFichierNor: Fin")
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub btn_ImpressionZone_Click(sender As Object, e As EventArgs) Handles btn_ImpressionZone.Click
         EcritureLog("btn_Impression_Click: Demande impression")
 
         ilistClassementInitial = Nothing
@@ -1024,7 +1024,7 @@ Public Class FPrincipal
         Dim imargins As Integer = 20
 
         ' This uses the same resume scheme as the truck print, with iTabFichier as a second cursor
-        ' inside the zone. Button1_Click resets both cursors before printing.
+        ' inside the zone. btn_ImpressionZone_Click resets both cursors before printing.
         Dim iPremiereZone As Integer = iTabControleEnCours
         For iTabControleEnCours = iTabControleEnCours To ilistClassementInitial.Count - 1
             'Si on atteind le bas du papier on compte 2 ligne surtout pour l'impression des info de livraison

@@ -4,8 +4,8 @@ Module Module1
     ''' </summary>
     Public listcFichier As List(Of cFichier)
     ''' <summary>
-    ''' Appends a dated line to the log in c:\local. The first call comes before Form1_Load creates
-    ''' that folder, so a failed write is ignored.
+    ''' Appends a dated line to the log in c:\local. The first call comes before FPrincipal_Load
+    ''' creates that folder, so a failed write is ignored.
     ''' </summary>
     Public Sub EcritureLog(ByVal str As String)
         Try

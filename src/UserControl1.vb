@@ -48,7 +48,7 @@ Public Class UserControl1
         EcritureLog("btn_RechercheZone_Click: Fin")
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btn_NomCamion.Click
+    Private Sub btn_NomCamion_Click(sender As Object, e As EventArgs) Handles btn_NomCamion.Click
         EcritureLog("btn_NomCamion: Debut modification nom camion")
         Dim f As New FNomCamion(Me, frm, Indice, False)
         f.ShowDialog()

@@ -35,7 +35,7 @@ Public Class CamionTests
                                                           DirectCast(d, FNomCamion).txt_NomCamion.Text = "Camion C"
                                                           DirectCast(d, FNomCamion).btn_Valider.PerformClick()
                                                       End Sub)
-        Clic(uc, "Button1_Click")
+        Clic(uc, "btn_NomCamion_Click")
         Assert.Equal("Camion C", uc.lbl_NomCamionFinal.Text)
         Assert.Equal("Camion C17122026", f.TC_Affichage_UC.TabPages(1).Text)
         Assert.Equal("Camion B18122026", f.TC_Affichage_UC.TabPages(0).Text)

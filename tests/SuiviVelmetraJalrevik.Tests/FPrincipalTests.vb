@@ -55,7 +55,7 @@ Public Class FPrincipalTests
     Private Sub Choisir(f As FPrincipal, zone As String)
         f.DGV_ListingSecteurAffichage.ClearSelection()
         f.DGV_ListingSecteurAffichage.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = zone).Selected = True
-        Clic(f, "DGV_ListingSecteurAffichage_MouseDown", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+        Clic(f, "DGV_ListingSecteurAffichage_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
     End Sub
 
     <Fact>
@@ -72,7 +72,7 @@ Public Class FPrincipalTests
 
     <Fact>
     Public Sub Journal_DebutEtFinDansLOrdre()
-        ' As after an earlier start: the first message is written before Form1_Load makes the folder.
+        ' As after an earlier start: the first message is written before FPrincipal_Load makes the folder.
         System.IO.Directory.CreateDirectory("c:\local")
         Dim journal As String = System.IO.Path.Combine("c:\local", "SuiviVelmetraJalrevik.log")
         Dim avant As Integer = If(System.IO.File.Exists(journal), System.IO.File.ReadAllLines(journal).Length, 0)

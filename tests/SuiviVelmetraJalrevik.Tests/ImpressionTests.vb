@@ -62,7 +62,7 @@ Public Class ImpressionTests
     Public Sub ListeParZone_SommesEtLongueurMax()
         Dim f As FPrincipal = Demarrer()
         LireExport(f)
-        Dim texte As String = Imprimer(f, "Button1_Click", f.PrintDocument2)
+        Dim texte As String = Imprimer(f, "btn_ImpressionZone_Click", f.PrintDocument2)
         Assert.Contains("Semaine: 51", texte)
         ' Zone 12 gathers 12.7 and 12.3: 3 alu and 3 PVC pallets, the longest frame 2400.
         Assert.Matches("Zone : 12 .*Pal: 6 .*Lg Max: 2400", texte)
@@ -87,7 +87,7 @@ Public Class ImpressionTests
         RepondreBouton("Open", chemin)
         Clic(f, "TSMI_LectureFichierExportVelmetra_Click")
         ' The zone goes on over a second page.
-        Dim texte As String = Imprimer(f, "Button1_Click", f.PrintDocument2)
+        Dim texte As String = Imprimer(f, "btn_ImpressionZone_Click", f.PrintDocument2)
         Assert.Equal(2, pages)
         Assert.Matches("40\.1 40100 +- +CLIENT 100", texte)
         ' A truck taller than a page is printed on one.
