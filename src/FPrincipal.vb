@@ -801,26 +801,23 @@ Public Class FPrincipal
         Dim f2 As New Font("Verdana", 8)
         Dim hauteur As Integer = 20
 
-        Dim x As New StringFormat()
-        x.Alignment = StringAlignment.Far
-
         Dim bSaut As Boolean = False
 
-        Dim iPosVoletPal As Integer = e.PageBounds.Width - 420
-        Dim iPosVoletVrac As Integer = e.PageBounds.Width - 360
-        Dim iPosBois As Integer = e.PageBounds.Width - 300
-        Dim iPosPor As Integer = e.PageBounds.Width - 240
-        Dim iPosLgMax As Integer = e.PageBounds.Width - 180
-        Dim iPosJour As Integer = e.PageBounds.Width - 120
-        Dim placeportchant As Size = TextRenderer.MeasureText("Porteur", f)
+        Dim iPosPal As Integer = e.PageBounds.Width - 420
+        Dim iPosDormant As Integer = e.PageBounds.Width - 360
+        Dim iPosVolet As Integer = e.PageBounds.Width - 300
+        Dim iPosBois As Integer = e.PageBounds.Width - 240
+        Dim iPosPor As Integer = e.PageBounds.Width - 180
+        Dim iPosLgMax As Integer = e.PageBounds.Width - 120
+        Dim placeporteur As Size = TextRenderer.MeasureText("Porteur", f)
         Dim placechant As Size = TextRenderer.MeasureText("Chantier", f)
 
 
         ' Legend: yellow for porteur and light blue for site addresses, matching the colours used
         ' on the delivery lines.
-        e.Graphics.FillRectangle(Brushes.Yellow, e.PageBounds.Width - 25 - placeportchant.Width, hauteur, placeportchant.Width, f.GetHeight)
+        e.Graphics.FillRectangle(Brushes.Yellow, e.PageBounds.Width - 25 - placeporteur.Width, hauteur, placeporteur.Width, f.GetHeight)
         e.Graphics.FillRectangle(Brushes.LightBlue, e.PageBounds.Width - 25 - placechant.Width, hauteur + f.GetHeight, placechant.Width, f.GetHeight)
-        e.Graphics.DrawString("Porteur", f, Brushes.Black, e.PageBounds.Width - 25 - placeportchant.Width, hauteur)
+        e.Graphics.DrawString("Porteur", f, Brushes.Black, e.PageBounds.Width - 25 - placeporteur.Width, hauteur)
         e.Graphics.DrawString("Chantier", f, Brushes.Black, e.PageBounds.Width - 25 - placechant.Width, hauteur + f.GetHeight)
 
         ' The loop variable is the form field. When a truck does not fit, the next PrintPage call
@@ -865,39 +862,39 @@ Public Class FPrincipal
             End Try
             e.Graphics.DrawString(sText, f, Brushes.Black, 20, hauteur)
             hauteur += f.GetHeight
-            e.Graphics.DrawString(ilistBodyCam.lbl_Palette_Camion.Text, f, Brushes.Black, iPosVoletPal, hauteur)
-            e.Graphics.DrawString("DT: " & CInt(ilistBodyCam.lbl_Dormant_Pvc.Tag) + CInt(ilistBodyCam.lbl_Dormant_Alu.Tag), f, Brushes.Black, iPosVoletVrac, hauteur)
-            e.Graphics.DrawString("VR:" & CInt(ilistBodyCam.lbl_Volet.Tag), f, Brushes.Black, iPosBois, hauteur)
+            e.Graphics.DrawString(ilistBodyCam.lbl_Palette_Camion.Text, f, Brushes.Black, iPosPal, hauteur)
+            e.Graphics.DrawString("DT: " & CInt(ilistBodyCam.lbl_Dormant_Pvc.Tag) + CInt(ilistBodyCam.lbl_Dormant_Alu.Tag), f, Brushes.Black, iPosDormant, hauteur)
+            e.Graphics.DrawString("VR:" & CInt(ilistBodyCam.lbl_Volet.Tag), f, Brushes.Black, iPosVolet, hauteur)
 
-            e.Graphics.DrawString(ilistBodyCam.lbl_Dormant_LgMaxDormant.Text, f, Brushes.Black, iPosJour, hauteur)
-            e.Graphics.DrawString("Bois:" & CInt(ilistBodyCam.lbl_Bois.Tag), f, Brushes.Black, iPosPor, hauteur)
-            e.Graphics.DrawString("Por:" & CInt(ilistBodyCam.lbl_Por.Tag), f, Brushes.Black, iPosLgMax, hauteur)
+            e.Graphics.DrawString(ilistBodyCam.lbl_Dormant_LgMaxDormant.Text, f, Brushes.Black, iPosLgMax, hauteur)
+            e.Graphics.DrawString("Bois:" & CInt(ilistBodyCam.lbl_Bois.Tag), f, Brushes.Black, iPosBois, hauteur)
+            e.Graphics.DrawString("Por:" & CInt(ilistBodyCam.lbl_Por.Tag), f, Brushes.Black, iPosPor, hauteur)
             hauteur += f.GetHeight
-            Dim iPosPalTotal As Integer = 50
+            Dim iPosLivraison As Integer = 50
             For Each row As DataGridViewRow In ilistBodyCam.DGV_Listing.Rows
-                Dim sligne As String = row.Index + 1 & ") " & Split(row.Cells(1).Value, vbCrLf)(0) & " - " & Replace(row.Cells(2).Value, vbCrLf, " ") & "     "
+                Dim sligne As String = row.Index + 1 & ") " & Split(row.Cells(ilistBodyCam.DGV_Listing_NomClient.Index).Value, vbCrLf)(0) & " - " & Replace(row.Cells(ilistBodyCam.DGV_Listing_Adresse.Index).Value, vbCrLf, " ") & "     "
                 Dim ssize As Size = TextRenderer.MeasureText(sligne, f2)
                 Dim ofichier As cFichier = row.Tag
 
-                If Split(row.Cells(1).Value, vbCrLf)(2) = "PORTEUR UNIQUEMENT" Or Split(row.Cells(1).Value, vbCrLf)(2) = "Porteur" Then
+                If Split(row.Cells(ilistBodyCam.DGV_Listing_NomClient.Index).Value, vbCrLf)(2) = "PORTEUR UNIQUEMENT" Or Split(row.Cells(ilistBodyCam.DGV_Listing_NomClient.Index).Value, vbCrLf)(2) = "Porteur" Then
                     ' A porteur delivery to a site address gets half yellow and half light blue.
                     If ofichier.TypeAdresse = "AdrChant" Then
-                        e.Graphics.FillRectangle(Brushes.Yellow, iPosPalTotal, hauteur, CInt(ssize.Width / 2), f2.GetHeight)
-                        e.Graphics.FillRectangle(Brushes.LightBlue, iPosPalTotal + CInt(ssize.Width / 2), hauteur, CInt(ssize.Width / 2), f2.GetHeight)
+                        e.Graphics.FillRectangle(Brushes.Yellow, iPosLivraison, hauteur, CInt(ssize.Width / 2), f2.GetHeight)
+                        e.Graphics.FillRectangle(Brushes.LightBlue, iPosLivraison + CInt(ssize.Width / 2), hauteur, CInt(ssize.Width / 2), f2.GetHeight)
                     Else
-                        e.Graphics.FillRectangle(Brushes.Yellow, iPosPalTotal, hauteur, ssize.Width, f2.GetHeight)
+                        e.Graphics.FillRectangle(Brushes.Yellow, iPosLivraison, hauteur, ssize.Width, f2.GetHeight)
                     End If
                 ElseIf ofichier.TypeAdresse = "AdrChant" Then
-                    e.Graphics.FillRectangle(Brushes.LightBlue, iPosPalTotal, hauteur, ssize.Width, f2.GetHeight)
+                    e.Graphics.FillRectangle(Brushes.LightBlue, iPosLivraison, hauteur, ssize.Width, f2.GetHeight)
                 End If
-                e.Graphics.DrawString(sligne, f2, Brushes.Black, iPosPalTotal, hauteur)
+                e.Graphics.DrawString(sligne, f2, Brushes.Black, iPosLivraison, hauteur)
                 hauteur += f2.GetHeight
-                e.Graphics.DrawString("Pal: " & ofichier.QtePal_Pvc + ofichier.QtePal_Alu, f2, Brushes.Black, iPosVoletPal, hauteur)
-                e.Graphics.DrawString("DT: " & ofichier.QteDormantSeulAlu + ofichier.QteDormantSeulPvc, f2, Brushes.Black, iPosVoletVrac, hauteur)
-                e.Graphics.DrawString("VR: " & ofichier.QteVolet, f2, Brushes.Black, iPosBois, hauteur)
-                e.Graphics.DrawString("Lg: " & ofichier.lgMax_Dormant, f2, Brushes.Black, iPosJour, hauteur)
-                e.Graphics.DrawString("Bois: " & ofichier.QteBois1, f2, Brushes.Black, iPosPor, hauteur)
-                e.Graphics.DrawString("Por: " & ofichier.QtePor, f2, Brushes.Black, iPosLgMax, hauteur)
+                e.Graphics.DrawString("Pal: " & ofichier.QtePal_Pvc + ofichier.QtePal_Alu, f2, Brushes.Black, iPosPal, hauteur)
+                e.Graphics.DrawString("DT: " & ofichier.QteDormantSeulAlu + ofichier.QteDormantSeulPvc, f2, Brushes.Black, iPosDormant, hauteur)
+                e.Graphics.DrawString("VR: " & ofichier.QteVolet, f2, Brushes.Black, iPosVolet, hauteur)
+                e.Graphics.DrawString("Lg: " & ofichier.lgMax_Dormant, f2, Brushes.Black, iPosLgMax, hauteur)
+                e.Graphics.DrawString("Bois: " & ofichier.QteBois1, f2, Brushes.Black, iPosBois, hauteur)
+                e.Graphics.DrawString("Por: " & ofichier.QtePor, f2, Brushes.Black, iPosPor, hauteur)
                 hauteur += f2.GetHeight
             Next
             hauteur += f.GetHeight
@@ -1009,19 +1006,13 @@ Public Class FPrincipal
         e.Graphics.DrawString("Semaine: " & Me.nSemaineLivraison, f, Brushes.Black, 400, hauteur)
         hauteur += f.GetHeight
 
-        Dim x As New StringFormat()
-        x.Alignment = StringAlignment.Far
-
-        Dim bSaut As Boolean = False
-
         Dim iPosDebFichier As Integer = 20
-        Dim iPosVoletPal As Integer = e.PageBounds.Width - 420
-        Dim iPosVoletVrac As Integer = e.PageBounds.Width - 360
-        Dim iPosBois As Integer = e.PageBounds.Width - 300
-        Dim iPosPor As Integer = e.PageBounds.Width - 240
-        Dim iPosLgMax As Integer = e.PageBounds.Width - 180
-        Dim iPosJour As Integer = e.PageBounds.Width - 120
-        Dim imargins As Integer = 20
+        Dim iPosPal As Integer = e.PageBounds.Width - 420
+        Dim iPosDormant As Integer = e.PageBounds.Width - 360
+        Dim iPosVolet As Integer = e.PageBounds.Width - 300
+        Dim iPosBois As Integer = e.PageBounds.Width - 240
+        Dim iPosPor As Integer = e.PageBounds.Width - 180
+        Dim iPosLgMax As Integer = e.PageBounds.Width - 120
 
         ' This uses the same resume scheme as the truck print, with iTabFichier as a second cursor
         ' inside the zone. btn_ImpressionZone_Click resets both cursors before printing.
@@ -1036,7 +1027,7 @@ Public Class FPrincipal
             End If
             ' Lg Max is the largest lgMax_Dormant in the zone, not a sum. Each group holds at
             ' least one delivery, since it is created on its first add, so Max always has values.
-            Dim iQteVrac As Integer = CInt(ilistClassementInitial(iTabControleEnCours).ColLiv.Cast(Of Object).Select(Function(p) p.lgMax_Dormant).Max)
+            Dim iLgMax As Integer = CInt(ilistClassementInitial(iTabControleEnCours).ColLiv.Cast(Of Object).Select(Function(p) p.lgMax_Dormant).Max)
             Dim iQtePal As Integer = ilistClassementInitial(iTabControleEnCours).ColLiv.Cast(Of Object).Sum(Function(p) CInt(p.QtePal_Alu + p.QtePal_Pvc))
             Dim iQteDormant As Integer = ilistClassementInitial(iTabControleEnCours).ColLiv.Cast(Of Object).Sum(Function(p) CInt(p.QteDormantSeulPvc + p.QteDormantSeulAlu))
             Dim iQteBois1 As Integer = ilistClassementInitial(iTabControleEnCours).ColLiv.Cast(Of Object).Sum(Function(p) CInt(p.QteBois1))
@@ -1044,12 +1035,12 @@ Public Class FPrincipal
             Dim iQteVolet As Integer = ilistClassementInitial(iTabControleEnCours).ColLiv.Cast(Of Object).Sum(Function(p) CInt(p.QteVolet))
 
             e.Graphics.DrawString("Zone : " & ilistClassementInitial(iTabControleEnCours).Zone, f, Brushes.Black, iPosDebFichier, hauteur)
-            e.Graphics.DrawString(IIf(iQtePal = 0, "---", "Pal: " & iQtePal), f, Brushes.Black, iPosVoletPal, hauteur)
-            e.Graphics.DrawString(IIf(iQteDormant = 0, "---", "Dor: " & iQteDormant), f, Brushes.Black, iPosVoletVrac, hauteur)
-            e.Graphics.DrawString(IIf(iQteVolet = 0, "---", "Volet: " & iQteVolet), f, Brushes.Black, iPosBois, hauteur)
-            e.Graphics.DrawString(IIf(iQteVrac = 0, "---", "Lg Max: " & iQteVrac), f, Brushes.Black, iPosJour, hauteur)
-            e.Graphics.DrawString(IIf(iQteBois1 = 0, "---", "Bois: " & iQteBois1), f, Brushes.Black, iPosPor, hauteur)
-            e.Graphics.DrawString(IIf(iQtePor = 0, "---", "Por: " & iQtePor), f, Brushes.Black, iPosLgMax, hauteur)
+            e.Graphics.DrawString(IIf(iQtePal = 0, "---", "Pal: " & iQtePal), f, Brushes.Black, iPosPal, hauteur)
+            e.Graphics.DrawString(IIf(iQteDormant = 0, "---", "Dor: " & iQteDormant), f, Brushes.Black, iPosDormant, hauteur)
+            e.Graphics.DrawString(IIf(iQteVolet = 0, "---", "Volet: " & iQteVolet), f, Brushes.Black, iPosVolet, hauteur)
+            e.Graphics.DrawString(IIf(iLgMax = 0, "---", "Lg Max: " & iLgMax), f, Brushes.Black, iPosLgMax, hauteur)
+            e.Graphics.DrawString(IIf(iQteBois1 = 0, "---", "Bois: " & iQteBois1), f, Brushes.Black, iPosBois, hauteur)
+            e.Graphics.DrawString(IIf(iQtePor = 0, "---", "Por: " & iQtePor), f, Brushes.Black, iPosPor, hauteur)
 
             hauteur += f.GetHeight
             ' iTabFichier runs from 1 to Count, the range ColLiv.Item is read with here. After a
@@ -1074,13 +1065,13 @@ Public Class FPrincipal
                 e.Graphics.DrawString(oFichier.ZoneLiv & " " & oFichier.CodePostal & " " & oFichier.Ville & " - " & oFichier.NumCli & " " & oFichier.NomClient, f2, Brushes.Black, iPosDebFichier + 20, hauteur)
                 ' Blanks 200 units behind the figures so a long client line does not show through
                 ' them.
-                e.Graphics.FillRectangle(Brushes.White, New Rectangle(New Point(iPosVoletPal, hauteur), New Size(200, f2.GetHeight)))
-                e.Graphics.DrawString(IIf(oFichier.QtePal_Alu + oFichier.QtePal_Pvc = 0, "---", "Pal: " & oFichier.QtePal_Alu + oFichier.QtePal_Pvc), f2, Brushes.Black, iPosVoletPal, hauteur)
-                e.Graphics.DrawString(IIf(oFichier.QteDormantSeulPvc + oFichier.QteDormantSeulAlu = 0, "---", "Dor: " & oFichier.QteDormantSeulPvc + oFichier.QteDormantSeulAlu), f2, Brushes.Black, iPosVoletVrac, hauteur)
-                e.Graphics.DrawString(IIf(oFichier.QteVolet = 0, "---", "Volet: " & oFichier.QteVolet), f2, Brushes.Black, iPosBois, hauteur)
-                e.Graphics.DrawString(IIf(oFichier.QteBois1 = 0, "---", "Bois: " & oFichier.QteBois1), f2, Brushes.Black, iPosPor, hauteur)
-                e.Graphics.DrawString(IIf(oFichier.QtePor = 0, "---", "Por: " & oFichier.QtePor), f2, Brushes.Black, iPosLgMax, hauteur)
-                e.Graphics.DrawString(IIf(oFichier.lgMax_Dormant = 0, "---", "Lg Max: " & oFichier.lgMax_Dormant), f2, Brushes.Black, iPosJour, hauteur)
+                e.Graphics.FillRectangle(Brushes.White, New Rectangle(New Point(iPosPal, hauteur), New Size(200, f2.GetHeight)))
+                e.Graphics.DrawString(IIf(oFichier.QtePal_Alu + oFichier.QtePal_Pvc = 0, "---", "Pal: " & oFichier.QtePal_Alu + oFichier.QtePal_Pvc), f2, Brushes.Black, iPosPal, hauteur)
+                e.Graphics.DrawString(IIf(oFichier.QteDormantSeulPvc + oFichier.QteDormantSeulAlu = 0, "---", "Dor: " & oFichier.QteDormantSeulPvc + oFichier.QteDormantSeulAlu), f2, Brushes.Black, iPosDormant, hauteur)
+                e.Graphics.DrawString(IIf(oFichier.QteVolet = 0, "---", "Volet: " & oFichier.QteVolet), f2, Brushes.Black, iPosVolet, hauteur)
+                e.Graphics.DrawString(IIf(oFichier.QteBois1 = 0, "---", "Bois: " & oFichier.QteBois1), f2, Brushes.Black, iPosBois, hauteur)
+                e.Graphics.DrawString(IIf(oFichier.QtePor = 0, "---", "Por: " & oFichier.QtePor), f2, Brushes.Black, iPosPor, hauteur)
+                e.Graphics.DrawString(IIf(oFichier.lgMax_Dormant = 0, "---", "Lg Max: " & oFichier.lgMax_Dormant), f2, Brushes.Black, iPosLgMax, hauteur)
                 hauteur += f2.GetHeight
                 If oFichier.Livraison_Info1 <> "" Then
                     e.Graphics.DrawString(Replace(oFichier.Livraison_Info1, vbCrLf, " "), f2, Brushes.Black, iPosDebFichier + 50, hauteur)
