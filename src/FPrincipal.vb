@@ -388,7 +388,7 @@ Public Class FPrincipal
         ' method follow the current culture.
         Dim dJourChargement As Date = "01/01/1900"
         Dim dJourDepart As Date = "01/01/1900"
-        Dim NomClient1 As String = ""
+        Dim NomClient As String = ""
         Dim NumCli As String = ""
         Dim Accessibilite As String = ""
         Dim Livraison_info1 As String = ""
@@ -451,7 +451,7 @@ Public Class FPrincipal
                 iZoneRegroupement = Replace(Replace(sLigneTraiter, "<ZoneRegroupement>", ""), "</ZoneRegroupement>", "")
             End If
             If sLigneTraiter.StartsWith("<NomClient>") Then
-                NomClient1 = Replace(Replace(sLigneTraiter, "<NomClient>", ""), "</NomClient>", "")
+                NomClient = Replace(Replace(sLigneTraiter, "<NomClient>", ""), "</NomClient>", "")
             End If
             If sLigneTraiter.StartsWith("<NumCli>") Then
                 NumCli = Replace(Replace(sLigneTraiter, "<NumCli>", ""), "</NumCli>", "")
@@ -542,7 +542,7 @@ Public Class FPrincipal
                 oFichier.JourChargement = dJourChargement
                 oFichier.JourDepart = dJourDepart
                 oFichier.ZoneRegroupement = iZoneRegroupement
-                oFichier.NomClient = NomClient1
+                oFichier.NomClient = NomClient
                 oFichier.NumCli = NumCli
                 oFichier.Livraison_Info1 = sInfoTransferee
                 oFichier.Accessibilite = Accessibilite
@@ -701,13 +701,13 @@ Public Class FPrincipal
         lbl_Por.Tag += elt.QtePor
         lbl_Por.Text = "Portail: " & lbl_Por.Tag
 
-        Dim vol As String = "VOL: " & elt.QteVolet
-        Dim vob As String = "BOIS: " & elt.QteBois1
-        Dim vpo As String = "POR: " & elt.QtePor
+        Dim strVol As String = "VOL: " & elt.QteVolet
+        Dim strBois As String = "BOIS: " & elt.QteBois1
+        Dim strPor As String = "POR: " & elt.QtePor
 
-        DGV_ListingLieuLivraison.Rows(index).Cells(DGVTBC_DGV_ListingLieuLivraison_Volet.Index).Value = vol
-        DGV_ListingLieuLivraison.Rows(index).Cells(DGVTBC_DGV_ListingLieuLivraison_Bois1.Index).Value = vob
-        DGV_ListingLieuLivraison.Rows(index).Cells(DGVTBC_DGV_ListingLieuLivraison_Por.Index).Value = vpo
+        DGV_ListingLieuLivraison.Rows(index).Cells(DGVTBC_DGV_ListingLieuLivraison_Volet.Index).Value = strVol
+        DGV_ListingLieuLivraison.Rows(index).Cells(DGVTBC_DGV_ListingLieuLivraison_Bois1.Index).Value = strBois
+        DGV_ListingLieuLivraison.Rows(index).Cells(DGVTBC_DGV_ListingLieuLivraison_Por.Index).Value = strPor
 
         lbl_Volet.Tag += elt.QteVolet
 
@@ -716,18 +716,18 @@ Public Class FPrincipal
         ' smaller remainders become loose bundles: 1-3 give 1, 4-6 give 2, 7-9 give 3. Example: 29
         ' volets give 1 + 1 = 2 pallets and 0 loose, while 26 give 1 pallet with a remainder of 7,
         ' so 3 loose.
-        Dim nbpalette As Integer = lbl_Volet.Tag \ 19 + IIf(lbl_Volet.Tag Mod 19 >= 10, 1, 0)
-        Dim iRestant As Integer
+        Dim iVoletPal As Integer = lbl_Volet.Tag \ 19 + IIf(lbl_Volet.Tag Mod 19 >= 10, 1, 0)
+        Dim iVoletVrac As Integer
         If lbl_Volet.Tag Mod 19 < 10 And lbl_Volet.Tag Mod 19 >= 7 Then
-            iRestant = 3
+            iVoletVrac = 3
         ElseIf lbl_Volet.Tag Mod 19 < 7 And lbl_Volet.Tag Mod 19 >= 4 Then
-            iRestant = 2
+            iVoletVrac = 2
         ElseIf lbl_Volet.Tag Mod 19 < 4 And lbl_Volet.Tag Mod 19 >= 1 Then
-            iRestant = 1
+            iVoletVrac = 1
         Else
-            iRestant = 0
+            iVoletVrac = 0
         End If
-        lbl_VoletRecap.Text = "Soit: " & nbpalette & " Palette et " & iRestant & " Vrac"
+        lbl_VoletRecap.Text = "Soit: " & iVoletPal & " Palette et " & iVoletVrac & " Vrac"
 
         ' The row keeps its delivery, which the zone print reads back.
         DGV_ListingLieuLivraison.Rows(index).Tag = elt
@@ -777,11 +777,11 @@ Public Class FPrincipal
         End If
 
         ' Reselects the row of the current filter: the zone filter if set, otherwise the main one.
-        Dim stest As String = IIf(sFiltreSecondaireEnCours = "", sFiltrePrincipalEnCours, sFiltreSecondaireEnCours)
+        Dim sFiltreASelectionner As String = IIf(sFiltreSecondaireEnCours = "", sFiltrePrincipalEnCours, sFiltreSecondaireEnCours)
 
         Dim bSelectionPositionnee As Boolean = False
         For Each row As DataGridViewRow In DGV_ListingSecteurAffichage.Rows
-            If row.Cells(DGVTBC_DGV_ListingSecteurAffichage_ZoneLiv.Index).Value = stest Then
+            If row.Cells(DGVTBC_DGV_ListingSecteurAffichage_ZoneLiv.Index).Value = sFiltreASelectionner Then
                 row.Selected = True
                 row.Cells(DGVTBC_DGV_ListingSecteurAffichage_ZoneLiv.Index).Selected = True
                 bSelectionPositionnee = True

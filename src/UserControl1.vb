@@ -214,7 +214,7 @@ Public Class UserControl1
 
         ' A complete chassis counts as two pieces plus each opening. Standalone frames are not
         ' counted in pallets; they are shown apart as DORMANT.
-        Dim iDormantPvc As Integer = elt.QteChassisCompletPvc * 2 + elt.QteOuvrantPvc
+        Dim iPlacesPvc As Integer = elt.QteChassisCompletPvc * 2 + elt.QteOuvrantPvc
 
         Dim sAlu As String = "CHA: " & IIf(elt.QteChassisCompletAlu <> 0, elt.QteChassisCompletAlu, "-") & vbNewLine &
                              "DOR: " & IIf(elt.QteDormantSeulAlu <> 0, elt.QteDormantSeulAlu, "-") & vbNewLine &
@@ -222,7 +222,7 @@ Public Class UserControl1
                              "VIT: " & IIf(elt.QteVitrageAlu <> 0, elt.QteVitrageAlu, "-")
         DGV_Listing.Rows(index).Cells(DGV_Listing_ALU.Index).Value = sAlu
 
-        Dim iDormantAlu As Integer = elt.QteChassisCompletAlu * 2 + elt.QteOuvrantAlu
+        Dim iPlacesAlu As Integer = elt.QteChassisCompletAlu * 2 + elt.QteOuvrantAlu
 
         DGV_Listing.Rows(index).Cells(DGV_Listing_LgMaxDormant.Index).Value = elt.lgMax_Dormant
         ' The Tag keeps the longest frame over all rows. It starts at 0 in Affichage.
@@ -233,9 +233,9 @@ Public Class UserControl1
         ' Pallets are rounded up separately for frames and for glazing, ten per pallet. For
         ' example, 3 complete chassis and 1 opening give 7 frames, so 1 pallet; 12 glazings give 2
         ' more; 3 in all.
-        Dim iNbrPaletPvc As Integer = (iDormantPvc \ 10) + IIf((iDormantPvc Mod 10 <> 0), 1, 0) + (elt.QteVitragePvc \ 10) + IIf((elt.QteVitragePvc Mod 10 <> 0), 1, 0)
+        Dim iNbrPaletPvc As Integer = (iPlacesPvc \ 10) + IIf((iPlacesPvc Mod 10 <> 0), 1, 0) + (elt.QteVitragePvc \ 10) + IIf((elt.QteVitragePvc Mod 10 <> 0), 1, 0)
         ' Same rule as PVC but with eight pieces per pallet.
-        Dim iNbrPaletAlu As Integer = (iDormantAlu \ 8) + IIf((iDormantAlu Mod 8 <> 0), 1, 0) + (elt.QteVitrageAlu \ 8) + IIf((elt.QteVitrageAlu Mod 8 <> 0), 1, 0)
+        Dim iNbrPaletAlu As Integer = (iPlacesAlu \ 8) + IIf((iPlacesAlu Mod 8 <> 0), 1, 0) + (elt.QteVitrageAlu \ 8) + IIf((elt.QteVitrageAlu Mod 8 <> 0), 1, 0)
         Dim iDormantStand As Integer = elt.QteDormantSeulPvc
         Dim iDormantStandAlu As Integer = elt.QteDormantSeulAlu
         Dim tPvcRecap As String = "PAL: " & iNbrPaletPvc & vbNewLine & "DORMANT: " & iDormantStand
@@ -322,7 +322,7 @@ Public Class UserControl1
 
         DGV_Listing.Rows.Clear()
         ' 01/01/1900 marks "no date found". Both loops keep the latest date seen.
-        Dim MinJour As Date = "01/01/1900"
+        Dim MaxJourDepart As Date = "01/01/1900"
         Dim MaxJourCharge As Date = "01/01/1900"
 
 
@@ -333,21 +333,21 @@ Public Class UserControl1
 
             Dim dDepart As Date = elt.JourDepart
             Dim dChargement As Date = elt.JourChargement
-            If DateTime.Compare(dDepart, MinJour) > 0 Then MinJour = dDepart
+            If DateTime.Compare(dDepart, MaxJourDepart) > 0 Then MaxJourDepart = dDepart
             If DateTime.Compare(dChargement, MaxJourCharge) > 0 Then MaxJourCharge = dChargement
         Next
 
         ' With no delivery on the truck, or none after the marker, both boxes show the current
         ' time.
-        If DateTime.Compare(MinJour, "01/01/1900") = 0 Then MinJour = Now()
+        If DateTime.Compare(MaxJourDepart, "01/01/1900") = 0 Then MaxJourDepart = Now()
         If DateTime.Compare(MaxJourCharge, "01/01/1900") = 0 Then MaxJourCharge = Now()
 
-        txt_DepartCamion.Text = MinJour
+        txt_DepartCamion.Text = MaxJourDepart
         txt_DateChargement.Text = MaxJourCharge
 
         ' The tab title is the truck name followed by day, month and four-digit year with no
         ' separators. NomCamion keeps that same text.
-        Me.Parent.Text = lbl_NomCamionFinal.Text & DatePart(DateInterval.Day, MinJour).ToString("00") & DatePart(DateInterval.Month, MinJour).ToString("00") & DatePart(DateInterval.Year, MinJour).ToString("0000")
+        Me.Parent.Text = lbl_NomCamionFinal.Text & DatePart(DateInterval.Day, MaxJourDepart).ToString("00") & DatePart(DateInterval.Month, MaxJourDepart).ToString("00") & DatePart(DateInterval.Year, MaxJourDepart).ToString("0000")
         Me.NomCamion = Me.Parent.Text
 
     End Sub

@@ -17,11 +17,11 @@ Public Class cFichier
         Get
             ' A complete PVC frame takes two pallet places and an opening sash takes one.
             ' Dormant-only frames do not count toward pallets.
-            Dim vChassisComplet As Integer = QteChassisCompletPvc * 2 + QteOuvrantPvc
+            Dim vPlaces As Integer = QteChassisCompletPvc * 2 + QteOuvrantPvc
             ' Frames and glazing are packed separately, each rounded up to whole pallets of ten.
             ' For example, 3 frames and 5 sashes make 11 places, so 2 pallets; 4 glazing units
             ' make 1 more, for 3 in total.
-            Return (vChassisComplet \ 10) + IIf(vChassisComplet Mod 10 <> 0, 1, 0) + (QteVitragePvc \ 10) + IIf(QteVitragePvc Mod 10 <> 0, 1, 0)
+            Return (vPlaces \ 10) + IIf(vPlaces Mod 10 <> 0, 1, 0) + (QteVitragePvc \ 10) + IIf(QteVitragePvc Mod 10 <> 0, 1, 0)
         End Get
         Set(value As Integer)
 
@@ -29,9 +29,9 @@ Public Class cFichier
     End Property
     Public Property QtePal_Alu As Integer
         Get
-            Dim vChassisComplet As Integer = QteChassisCompletAlu * 2 + QteOuvrantAlu
+            Dim vPlaces As Integer = QteChassisCompletAlu * 2 + QteOuvrantAlu
             ' Same rule as PVC, but with eight places per aluminium pallet.
-            Return (vChassisComplet \ 8) + IIf(vChassisComplet Mod 8 <> 0, 1, 0) + (QteVitrageAlu \ 8) + IIf(QteVitrageAlu Mod 8 <> 0, 1, 0)
+            Return (vPlaces \ 8) + IIf(vPlaces Mod 8 <> 0, 1, 0) + (QteVitrageAlu \ 8) + IIf(QteVitrageAlu Mod 8 <> 0, 1, 0)
         End Get
         Set(value As Integer)
 
