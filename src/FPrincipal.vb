@@ -95,14 +95,11 @@ Public Class FPrincipal
         If System.IO.File.Exists(sPathFichierSauvegarde) Then
             System.IO.File.Delete(sPathFichierSauvegarde)
         End If
-        Dim li1, li2, li3, li4, li5, li6, li7 As String
+        Dim li1, li2, li3, li4 As String
         li1 = vbTab
         li2 = vbTab & vbTab
         li3 = vbTab & vbTab & vbTab
         li4 = vbTab & vbTab & vbTab & vbTab
-        li5 = vbTab & vbTab & vbTab & vbTab & vbTab
-        li6 = vbTab & vbTab & vbTab & vbTab & vbTab & vbTab
-        li7 = vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab
 
 
         ' The document is written as text, line by line. The element names and the
@@ -122,7 +119,7 @@ Public Class FPrincipal
                     System.IO.File.AppendAllText(sPathFichierSauvegarde, li3 & "<NomCamion>" & oTabC.Text & "</NomCamion>" & vbCrLf)
                     ' With no departure date the truck is still written, with week 0.
                     Dim iSemaineDepart As Integer = 0
-                    If ouc.txt_DepartCamion.Text.ToString <> "" Then
+                    If ouc.txt_DepartCamion.Text <> "" Then
                         ' Week number of the departure date, using the current culture's week rule
                         ' and first day. The text must convert to a date.
                         iSemaineDepart = System.Globalization.CultureInfo.CurrentCulture.Calendar.GetWeekOfYear(ouc.txt_DepartCamion.Text, System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat.CalendarWeekRule, System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat.FirstDayOfWeek)
@@ -252,7 +249,6 @@ Public Class FPrincipal
 
     Private Sub btn_Impression_Click(sender As Object, e As EventArgs) Handles btn_Impression.Click
         EcritureLog("btn_Impression_Click: Demande impression")
-        ilistClassement = Nothing
         ilistClassement = New List(Of ClassementChargement)
 
         For icpt = 0 To TC_Affichage_UC.Controls.Count - 1
@@ -391,7 +387,6 @@ Public Class FPrincipal
         Dim NomClient As String = ""
         Dim NumCli As String = ""
         Dim Accessibilite As String = ""
-        Dim Livraison_info1 As String = ""
         Dim IntituleAdresse As String = ""
         Dim Adresse1 As String = ""
         Dim Adresse2 As String = ""
@@ -418,8 +413,7 @@ Public Class FPrincipal
         ' own line, and tabs are removed first so indentation does not matter. Leading spaces
         ' would stop a match.
         For Each sline As String In slines
-            Dim sLigneTraiter As String = sline
-            sLigneTraiter = Replace(sLigneTraiter, vbTab, "")
+            Dim sLigneTraiter As String = Replace(sline, vbTab, "")
             If sLigneTraiter.StartsWith("<IndiceCamion>") Then
                 ' Values are converted implicitly, so a non-numeric count or index throws and
                 ' stops the reading. The last IndiceCamion in the file gives the return file its
@@ -915,8 +909,7 @@ Public Class FPrincipal
         EcritureLog("LectureFichierNor: Debut lecture sauvegarde")
         Dim slines As String() = System.IO.File.ReadAllLines(path)
         For Each sLine As String In slines
-            Dim sLigneTraiter As String = sLine
-            sLigneTraiter = Replace(sLigneTraiter, vbTab, "")
+            Dim sLigneTraiter As String = Replace(sLine, vbTab, "")
             If sLigneTraiter.StartsWith("<Velmetra>") Then
             ElseIf sLigneTraiter.StartsWith("<IndiceCamion>") Then
             ElseIf sLigneTraiter.StartsWith("<Trajet>") Then
@@ -967,7 +960,6 @@ Public Class FPrincipal
     Private Sub btn_ImpressionZone_Click(sender As Object, e As EventArgs) Handles btn_ImpressionZone.Click
         EcritureLog("btn_Impression_Click: Demande impression")
 
-        ilistClassementInitial = Nothing
         ilistClassementInitial = New List(Of ClassementChargementInitial)
 
         For Each OrowG As DataGridViewRow In DGV_ListingLieuLivraison.Rows

@@ -1,4 +1,3 @@
-Imports System.Runtime.InteropServices
 ''' <summary>
 ''' Lists this truck's delivery zones plus unassigned ones; validating writes the ticked zones to
 ''' the panel's label.

@@ -38,18 +38,16 @@ Module Module1
         Dim AllCellsStyle2 As New DataGridViewCellStyle()
         With AllCellsStyle2
             .BackColor = Color.White
-            Dim iFontSize As Double = 10
-            .Font = New Font("Segoe UI", iFontSize, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-            .ForeColor = Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+            .Font = New Font("Segoe UI", 10, FontStyle.Regular, GraphicsUnit.Point, 0)
+            .ForeColor = Color.FromArgb(64, 64, 64)
             .SelectionBackColor = Color.LightBlue
             .SelectionForeColor = Color.Black
         End With
         Dim AllCellsStyleAlternat As New DataGridViewCellStyle()
         With AllCellsStyleAlternat
             .BackColor = Color.LightGray
-            Dim iFontSize As Double = 10
-            .Font = New Font("Segoe UI", iFontSize, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-            .ForeColor = Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+            .Font = New Font("Segoe UI", 10, FontStyle.Regular, GraphicsUnit.Point, 0)
+            .ForeColor = Color.FromArgb(64, 64, 64)
             .SelectionBackColor = Color.LightBlue
             .SelectionForeColor = Color.Black
         End With

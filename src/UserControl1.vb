@@ -1,4 +1,3 @@
-Imports System.Drawing.Drawing2D
 Public Class UserControl1
     Private frm As FPrincipal
 
@@ -77,7 +76,7 @@ Public Class UserControl1
         End If
 
         If (e.Effect = DragDropEffects.Move) Then
-            Dim rowToMove As DataGridViewRow = CType(e.Data.GetData(GetType(DataGridViewRow)), DataGridViewRow)
+            Dim rowToMove As DataGridViewRow = e.Data.GetData(GetType(DataGridViewRow))
             ' Only a row of this grid is moved: a file, a text or another truck's row changes nothing.
             If rowToMove Is Nothing OrElse rowToMove.DataGridView IsNot DGV_Listing Then Exit Sub
 
@@ -123,9 +122,7 @@ Public Class UserControl1
                 If DGV_Listing.RowCount < 1 Then
                     Exit Sub
                 Else
-                    Dim dropEffect As DragDropEffects = DGV_Listing.DoDragDrop(
-            DGV_Listing.Rows(rowIndexFromMouseDown1),
-            DragDropEffects.Move)
+                    DGV_Listing.DoDragDrop(DGV_Listing.Rows(rowIndexFromMouseDown1), DragDropEffects.Move)
 
                 End If
 
