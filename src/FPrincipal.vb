@@ -818,29 +818,29 @@ Public Class FPrincipal
         ' resumes at that same truck. btn_Impression_Click resets it to 0 before printing.
         Dim iPremierCamion As Integer = iTabControleEnCours
         For iTabControleEnCours = iTabControleEnCours To ilistClassementAffichage.Count - 1
-            Dim ilistBodyCam As UserControl1 = ilistClassementAffichage(iTabControleEnCours).uc
+            Dim ouc As UserControl1 = ilistClassementAffichage(iTabControleEnCours).uc
             ' A truck is printed whole or moved to the next page. It needs three bold lines plus
             ' two regular lines per delivery, and 100 units are kept free at the bottom. The first
             ' truck of a page is printed even when it is taller than the page, and cut at its bottom.
-            If iTabControleEnCours > iPremierCamion And e.PageBounds.Height - 100 < hauteur + f.GetHeight * 3 + 2 * f2.GetHeight * ilistBodyCam.DGV_Listing.RowCount Then
+            If iTabControleEnCours > iPremierCamion And e.PageBounds.Height - 100 < hauteur + f.GetHeight * 3 + 2 * f2.GetHeight * ouc.DGV_Listing.RowCount Then
                 e.HasMorePages = True
                 bSaut = True
                 Exit For
             End If
-            Dim slistSecteur = Split(ilistBodyCam.lbl_Zone.Text, vbCrLf)
+            Dim slistSecteur = Split(ouc.lbl_Zone.Text, vbCrLf)
             Dim ss As String = ""
             For Each s In slistSecteur
                 ' The truck's zones are printed on one line, separated by commas.
                 ss &= IIf(ss <> "", ", ", "") & s
             Next
-            e.Graphics.DrawString("Camion: " & ilistBodyCam.lbl_NomCamionFinal.Text & vbTab & "Zone : " & ss, f, Brushes.Black, 20, hauteur)
+            e.Graphics.DrawString("Camion: " & ouc.lbl_NomCamionFinal.Text & vbTab & "Zone : " & ss, f, Brushes.Black, 20, hauteur)
             hauteur += f.GetHeight
 
             Dim sText As String = "Jour Chargement: "
             Try
                 ' The day name is printed in French. If the date text does not convert, only the
                 ' label is printed.
-                Select Case CDate(ilistBodyCam.txt_DateChargement.Text).DayOfWeek
+                Select Case CDate(ouc.txt_DateChargement.Text).DayOfWeek
                     Case DayOfWeek.Monday : sText &= " Lundi"
                     Case DayOfWeek.Tuesday : sText &= " Mardi"
                     Case DayOfWeek.Wednesday : sText &= " Mercredi"
@@ -850,27 +850,27 @@ Public Class FPrincipal
                     Case DayOfWeek.Sunday : sText &= " Dimanche"
                 End Select
                 ' At most the first 16 characters of the date text are printed.
-                sText &= " " & Mid(ilistBodyCam.txt_DateChargement.Text, 1, 16)
+                sText &= " " & Mid(ouc.txt_DateChargement.Text, 1, 16)
             Catch ex As Exception
 
             End Try
             e.Graphics.DrawString(sText, f, Brushes.Black, 20, hauteur)
             hauteur += f.GetHeight
-            e.Graphics.DrawString(ilistBodyCam.lbl_Palette_Camion.Text, f, Brushes.Black, iPosPal, hauteur)
-            e.Graphics.DrawString("DT: " & CInt(ilistBodyCam.lbl_Dormant_Pvc.Tag) + CInt(ilistBodyCam.lbl_Dormant_Alu.Tag), f, Brushes.Black, iPosDormant, hauteur)
-            e.Graphics.DrawString("VR:" & CInt(ilistBodyCam.lbl_Volet.Tag), f, Brushes.Black, iPosVolet, hauteur)
+            e.Graphics.DrawString(ouc.lbl_Palette_Camion.Text, f, Brushes.Black, iPosPal, hauteur)
+            e.Graphics.DrawString("DT: " & CInt(ouc.lbl_Dormant_Pvc.Tag) + CInt(ouc.lbl_Dormant_Alu.Tag), f, Brushes.Black, iPosDormant, hauteur)
+            e.Graphics.DrawString("VR:" & CInt(ouc.lbl_Volet.Tag), f, Brushes.Black, iPosVolet, hauteur)
 
-            e.Graphics.DrawString(ilistBodyCam.lbl_Dormant_LgMaxDormant.Text, f, Brushes.Black, iPosLgMax, hauteur)
-            e.Graphics.DrawString("Bois:" & CInt(ilistBodyCam.lbl_Bois.Tag), f, Brushes.Black, iPosBois, hauteur)
-            e.Graphics.DrawString("Por:" & CInt(ilistBodyCam.lbl_Por.Tag), f, Brushes.Black, iPosPor, hauteur)
+            e.Graphics.DrawString(ouc.lbl_Dormant_LgMaxDormant.Text, f, Brushes.Black, iPosLgMax, hauteur)
+            e.Graphics.DrawString("Bois:" & CInt(ouc.lbl_Bois.Tag), f, Brushes.Black, iPosBois, hauteur)
+            e.Graphics.DrawString("Por:" & CInt(ouc.lbl_Por.Tag), f, Brushes.Black, iPosPor, hauteur)
             hauteur += f.GetHeight
             Dim iPosLivraison As Integer = 50
-            For Each row As DataGridViewRow In ilistBodyCam.DGV_Listing.Rows
-                Dim sligne As String = row.Index + 1 & ") " & Split(row.Cells(ilistBodyCam.DGV_Listing_NomClient.Index).Value, vbCrLf)(0) & " - " & Replace(row.Cells(ilistBodyCam.DGV_Listing_Adresse.Index).Value, vbCrLf, " ") & "     "
+            For Each row As DataGridViewRow In ouc.DGV_Listing.Rows
+                Dim sligne As String = row.Index + 1 & ") " & Split(row.Cells(ouc.DGV_Listing_NomClient.Index).Value, vbCrLf)(0) & " - " & Replace(row.Cells(ouc.DGV_Listing_Adresse.Index).Value, vbCrLf, " ") & "     "
                 Dim ssize As Size = TextRenderer.MeasureText(sligne, f2)
                 Dim ofichier As cFichier = row.Tag
 
-                If Split(row.Cells(ilistBodyCam.DGV_Listing_NomClient.Index).Value, vbCrLf)(2) = "PORTEUR UNIQUEMENT" Or Split(row.Cells(ilistBodyCam.DGV_Listing_NomClient.Index).Value, vbCrLf)(2) = "Porteur" Then
+                If Split(row.Cells(ouc.DGV_Listing_NomClient.Index).Value, vbCrLf)(2) = "PORTEUR UNIQUEMENT" Or Split(row.Cells(ouc.DGV_Listing_NomClient.Index).Value, vbCrLf)(2) = "Porteur" Then
                     ' A porteur delivery to a site address gets half yellow and half light blue.
                     If ofichier.TypeAdresse = "AdrChant" Then
                         e.Graphics.FillRectangle(Brushes.Yellow, iPosLivraison, hauteur, CInt(ssize.Width / 2), f2.GetHeight)
