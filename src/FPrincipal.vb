@@ -745,12 +745,12 @@ Public Class FPrincipal
                 DGV_ListingSecteurAffichage.Rows.Add(oFichier.ZoneRegroupement, oFichier.ZoneLiv)
             Next
         Else
-            Dim ss As String = ""
+            Dim sZones As String = ""
             If TC_Affichage_UC.SelectedIndex <> -1 Then
                 Dim ouc As UserControl1 = TC_Affichage_UC.TabPages(TC_Affichage_UC.SelectedIndex).Controls(0)
-                ss = ouc.lbl_Zone.Text
+                sZones = ouc.lbl_Zone.Text
             End If
-            Dim slistSecteur = Split(ss, vbCrLf)
+            Dim slistSecteur = Split(sZones, vbCrLf)
             For Each oFichier In listcFichier.Where(Function(p) p.Id_Camion = -1).ToList
                 oFichier.bAff = False
                 For Each sstr In slistSecteur
@@ -828,12 +828,12 @@ Public Class FPrincipal
                 Exit For
             End If
             Dim slistSecteur = Split(ouc.lbl_Zone.Text, vbCrLf)
-            Dim ss As String = ""
+            Dim sZones As String = ""
             For Each s In slistSecteur
                 ' The truck's zones are printed on one line, separated by commas.
-                ss &= IIf(ss <> "", ", ", "") & s
+                sZones &= IIf(sZones <> "", ", ", "") & s
             Next
-            e.Graphics.DrawString("Camion: " & ouc.lbl_NomCamionFinal.Text & vbTab & "Zone : " & ss, f, Brushes.Black, 20, hauteur)
+            e.Graphics.DrawString("Camion: " & ouc.lbl_NomCamionFinal.Text & vbTab & "Zone : " & sZones, f, Brushes.Black, 20, hauteur)
             hauteur += f.GetHeight
 
             Dim sText As String = "Jour Chargement: "
