@@ -404,7 +404,7 @@ Public Class FPrincipal
         Dim QteOuvrantAlu As Integer = 0
         Dim QteVitrageAlu As Integer = 0
         Dim QteVolet As Integer = 0
-        Dim QteBois1 As Integer = 0
+        Dim QteBois As Integer = 0
         Dim QtePor As Integer = 0
         Dim sTypeAdresse As String = ""
         Dim lgMax_Dormant As Integer = 0
@@ -514,7 +514,7 @@ Public Class FPrincipal
                 QteVolet = Replace(Replace(sLigneTraiter, "<QteVolet>", ""), "</QteVolet>", "")
             End If
             If sLigneTraiter.StartsWith("<QteBoi>") Then
-                QteBois1 = Replace(Replace(sLigneTraiter, "<QteBoi>", ""), "</QteBoi>", "")
+                QteBois = Replace(Replace(sLigneTraiter, "<QteBoi>", ""), "</QteBoi>", "")
             End If
             If sLigneTraiter.StartsWith("<QteEgi>") Then
                 QtePor = Replace(Replace(sLigneTraiter, "<QteEgi>", ""), "</QteEgi>", "")
@@ -529,7 +529,7 @@ Public Class FPrincipal
             ' address.
             If sLigneTraiter.StartsWith("</Adresse>") Then
                 Dim oFichier As New cFichier
-                oFichier.IndiceCamion1 = iIndiceCamion
+                oFichier.IndiceCamion = iIndiceCamion
                 oFichier.IndiceLivraison = iIndiceLivraison
                 oFichier.Semaine_Livraison = iSemaineLivraison
                 oFichier.ZoneLiv = sZoneLiv
@@ -538,7 +538,7 @@ Public Class FPrincipal
                 oFichier.ZoneRegroupement = iZoneRegroupement
                 oFichier.NomClient = NomClient
                 oFichier.NumCli = NumCli
-                oFichier.Livraison_Info1 = sInfoTransferee
+                oFichier.Livraison_Info = sInfoTransferee
                 oFichier.Accessibilite = Accessibilite
                 oFichier.IntituleAdresse = IntituleAdresse
                 oFichier.Adresse1 = Adresse1
@@ -557,7 +557,7 @@ Public Class FPrincipal
                 oFichier.QteOuvrantAlu = QteOuvrantAlu
                 oFichier.QteVitrageAlu = QteVitrageAlu
                 oFichier.QteVolet = QteVolet
-                oFichier.QteBois1 = QteBois1
+                oFichier.QteBois = QteBois
                 oFichier.QtePor = QtePor
                 sInfoTransferee = ""
                 ' Records are appended, so a list already loaded is kept and extended.
@@ -648,7 +648,7 @@ Public Class FPrincipal
         ' The client cell holds three lines: the name, the address title (blank when equal to the
         ' name) and the accessibility.
         index = DGV_ListingLieuLivraison.Rows.Add(elt.ZoneRegroupement & vbCrLf & elt.ZoneLiv, elt.NomClient & vbCrLf & IIf(elt.IntituleAdresse <> elt.NomClient, elt.IntituleAdresse, "") & vbCrLf & elt.Accessibilite,
-                                            elt.Adresse1 & vbCrLf & elt.Adresse2 & vbCrLf & elt.CodePostal & " " & elt.Ville, elt.TypeAdresse, elt.IndiceCamion1, elt.IndiceLivraison, elt.Livraison_Info1, elt.Semaine_Livraison)
+                                            elt.Adresse1 & vbCrLf & elt.Adresse2 & vbCrLf & elt.CodePostal & " " & elt.Ville, elt.TypeAdresse, elt.IndiceCamion, elt.IndiceLivraison, elt.Livraison_Info, elt.Semaine_Livraison)
         ' Orange marks site addresses and yellow marks porteur deliveries.
         If elt.TypeAdresse = "AdrChant" Then
             DGV_ListingLieuLivraison.Rows(index).Cells(DGVTBC_DGV_ListingLieuLivraison_ZoneRegroupement_ZoneLiv.Index).Style.BackColor = Color.Orange
@@ -689,14 +689,14 @@ Public Class FPrincipal
         lbl_Palette_Alu.Text = "Palette Alu: " & lbl_Palette_Alu.Tag
         lbl_Dormant_Alu.Text = "Vrac Alu: " & lbl_Dormant_Alu.Tag
 
-        lbl_Bois1.Tag += elt.QteBois1
+        lbl_Bois1.Tag += elt.QteBois
         lbl_Bois1.Text = "Chassis Bois: " & lbl_Bois1.Tag
 
         lbl_Por.Tag += elt.QtePor
         lbl_Por.Text = "Portail: " & lbl_Por.Tag
 
         Dim strVol As String = "VOL: " & elt.QteVolet
-        Dim strBois As String = "BOIS: " & elt.QteBois1
+        Dim strBois As String = "BOIS: " & elt.QteBois
         Dim strPor As String = "POR: " & elt.QtePor
 
         DGV_ListingLieuLivraison.Rows(index).Cells(DGVTBC_DGV_ListingLieuLivraison_Volet.Index).Value = strVol
@@ -887,7 +887,7 @@ Public Class FPrincipal
                 e.Graphics.DrawString("DT: " & ofichier.QteDormantSeulAlu + ofichier.QteDormantSeulPvc, f2, Brushes.Black, iPosDormant, hauteur)
                 e.Graphics.DrawString("VR: " & ofichier.QteVolet, f2, Brushes.Black, iPosVolet, hauteur)
                 e.Graphics.DrawString("Lg: " & ofichier.lgMax_Dormant, f2, Brushes.Black, iPosLgMax, hauteur)
-                e.Graphics.DrawString("Bois: " & ofichier.QteBois1, f2, Brushes.Black, iPosBois, hauteur)
+                e.Graphics.DrawString("Bois: " & ofichier.QteBois, f2, Brushes.Black, iPosBois, hauteur)
                 e.Graphics.DrawString("Por: " & ofichier.QtePor, f2, Brushes.Black, iPosPor, hauteur)
                 hauteur += f2.GetHeight
             Next
@@ -1022,7 +1022,7 @@ Public Class FPrincipal
             Dim iLgMax As Integer = CInt(ilistClassementInitial(iTabControleEnCours).ColLiv.Cast(Of Object).Select(Function(p) p.lgMax_Dormant).Max)
             Dim iQtePal As Integer = ilistClassementInitial(iTabControleEnCours).ColLiv.Cast(Of Object).Sum(Function(p) CInt(p.QtePal_Alu + p.QtePal_Pvc))
             Dim iQteDormant As Integer = ilistClassementInitial(iTabControleEnCours).ColLiv.Cast(Of Object).Sum(Function(p) CInt(p.QteDormantSeulPvc + p.QteDormantSeulAlu))
-            Dim iQteBois1 As Integer = ilistClassementInitial(iTabControleEnCours).ColLiv.Cast(Of Object).Sum(Function(p) CInt(p.QteBois1))
+            Dim iQteBois As Integer = ilistClassementInitial(iTabControleEnCours).ColLiv.Cast(Of Object).Sum(Function(p) CInt(p.QteBois))
             Dim iQtePor As Integer = ilistClassementInitial(iTabControleEnCours).ColLiv.Cast(Of Object).Sum(Function(p) CInt(p.QtePor))
             Dim iQteVolet As Integer = ilistClassementInitial(iTabControleEnCours).ColLiv.Cast(Of Object).Sum(Function(p) CInt(p.QteVolet))
 
@@ -1031,7 +1031,7 @@ Public Class FPrincipal
             e.Graphics.DrawString(IIf(iQteDormant = 0, "---", "Dor: " & iQteDormant), f, Brushes.Black, iPosDormant, hauteur)
             e.Graphics.DrawString(IIf(iQteVolet = 0, "---", "Volet: " & iQteVolet), f, Brushes.Black, iPosVolet, hauteur)
             e.Graphics.DrawString(IIf(iLgMax = 0, "---", "Lg Max: " & iLgMax), f, Brushes.Black, iPosLgMax, hauteur)
-            e.Graphics.DrawString(IIf(iQteBois1 = 0, "---", "Bois: " & iQteBois1), f, Brushes.Black, iPosBois, hauteur)
+            e.Graphics.DrawString(IIf(iQteBois = 0, "---", "Bois: " & iQteBois), f, Brushes.Black, iPosBois, hauteur)
             e.Graphics.DrawString(IIf(iQtePor = 0, "---", "Por: " & iQtePor), f, Brushes.Black, iPosPor, hauteur)
 
             hauteur += f.GetHeight
@@ -1061,12 +1061,12 @@ Public Class FPrincipal
                 e.Graphics.DrawString(IIf(oFichier.QtePal_Alu + oFichier.QtePal_Pvc = 0, "---", "Pal: " & oFichier.QtePal_Alu + oFichier.QtePal_Pvc), f2, Brushes.Black, iPosPal, hauteur)
                 e.Graphics.DrawString(IIf(oFichier.QteDormantSeulPvc + oFichier.QteDormantSeulAlu = 0, "---", "Dor: " & oFichier.QteDormantSeulPvc + oFichier.QteDormantSeulAlu), f2, Brushes.Black, iPosDormant, hauteur)
                 e.Graphics.DrawString(IIf(oFichier.QteVolet = 0, "---", "Volet: " & oFichier.QteVolet), f2, Brushes.Black, iPosVolet, hauteur)
-                e.Graphics.DrawString(IIf(oFichier.QteBois1 = 0, "---", "Bois: " & oFichier.QteBois1), f2, Brushes.Black, iPosBois, hauteur)
+                e.Graphics.DrawString(IIf(oFichier.QteBois = 0, "---", "Bois: " & oFichier.QteBois), f2, Brushes.Black, iPosBois, hauteur)
                 e.Graphics.DrawString(IIf(oFichier.QtePor = 0, "---", "Por: " & oFichier.QtePor), f2, Brushes.Black, iPosPor, hauteur)
                 e.Graphics.DrawString(IIf(oFichier.lgMax_Dormant = 0, "---", "Lg Max: " & oFichier.lgMax_Dormant), f2, Brushes.Black, iPosLgMax, hauteur)
                 hauteur += f2.GetHeight
-                If oFichier.Livraison_Info1 <> "" Then
-                    e.Graphics.DrawString(Replace(oFichier.Livraison_Info1, vbCrLf, " "), f2, Brushes.Black, iPosDebFichier + 50, hauteur)
+                If oFichier.Livraison_Info <> "" Then
+                    e.Graphics.DrawString(Replace(oFichier.Livraison_Info, vbCrLf, " "), f2, Brushes.Black, iPosDebFichier + 50, hauteur)
                     hauteur += f2.GetHeight
                 End If
             Next

@@ -189,7 +189,7 @@ Public Class UserControl1
     Private Sub AffichageLigne(elt As cFichier)
         ' The values follow the grid's column order, including the hidden IndiceCamion,
         ' IndiceLivraison and SemaineLivraison columns.
-        Dim index As Integer = DGV_Listing.Rows.Add(New Object() {elt.ZoneRegroupement & vbNewLine & elt.ZoneLiv, "" & elt.NumCli & " " & elt.NomClient & vbNewLine & IIf(elt.IntituleAdresse <> elt.NomClient, elt.IntituleAdresse, "") & vbNewLine & elt.Accessibilite, elt.Adresse1 & vbNewLine & elt.Adresse2 & vbNewLine & elt.CodePostal & " " & elt.Ville, elt.TypeAdresse, elt.IndiceCamion1, elt.IndiceLivraison, elt.Livraison_Info1, elt.Semaine_Livraison})
+        Dim index As Integer = DGV_Listing.Rows.Add(New Object() {elt.ZoneRegroupement & vbNewLine & elt.ZoneLiv, "" & elt.NumCli & " " & elt.NomClient & vbNewLine & IIf(elt.IntituleAdresse <> elt.NomClient, elt.IntituleAdresse, "") & vbNewLine & elt.Accessibilite, elt.Adresse1 & vbNewLine & elt.Adresse2 & vbNewLine & elt.CodePostal & " " & elt.Ville, elt.TypeAdresse, elt.IndiceCamion, elt.IndiceLivraison, elt.Livraison_Info, elt.Semaine_Livraison})
 
         If elt.TypeAdresse = "AdrChant" Then
 
@@ -242,7 +242,7 @@ Public Class UserControl1
 
         Dim strVol As String = "VOL:" & elt.QteVolet
         DGV_Listing.Rows(index).Cells(DGV_Listing_Volet.Index).Value = strVol
-        Dim strBois As String = "BOIS:" & elt.QteBois1
+        Dim strBois As String = "BOIS:" & elt.QteBois
         DGV_Listing.Rows(index).Cells(DGV_Listing_Bois1.Index).Value = strBois
         Dim strPor As String = "POR:" & elt.QtePor
         DGV_Listing.Rows(index).Cells(DGV_Listing_Por.Index).Value = strPor
@@ -261,7 +261,7 @@ Public Class UserControl1
 
         lbl_Volet.Tag += elt.QteVolet
         lbl_Volet.Text = "Volet: " & lbl_Volet.Tag
-        lbl_Bois.Tag += elt.QteBois1
+        lbl_Bois.Tag += elt.QteBois
         lbl_Bois.Text = "Bois: " & lbl_Bois.Tag
         lbl_Por.Tag += elt.QtePor
         lbl_Por.Text = "Por: " & lbl_Por.Tag

@@ -38,8 +38,8 @@ Public Class cFichier
         End Set
     End Property
     Public Property QtePalVol As Integer = 0
-    Public Property Livraison_Info1 As String
-    Public Property IndiceCamion1 As String
+    Public Property Livraison_Info As String
+    Public Property IndiceCamion As String
     Public Property IndiceLivraison As String
     Public Property Id_Camion As Integer = -1
     Public Property bAff As Boolean = True
@@ -54,6 +54,6 @@ Public Class cFichier
     Public Property QteOuvrantAlu As Integer = 0
     Public Property QteVitrageAlu As Integer = 0
     Public Property QteVolet As Integer = 0
-    Public Property QteBois1 As Integer = 0
+    Public Property QteBois As Integer = 0
     Public Property QtePor As Integer = 0
 End Class

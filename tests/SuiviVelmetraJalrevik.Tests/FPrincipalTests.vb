@@ -15,7 +15,7 @@ Public Class FPrincipalTests
         ' Sorted on the padded postal code: 01000, 08000, 44000, 75001.
         Assert.Equal({"DUPONT", "LEROY MENUISERIE", "MARTIN BATIMENT", "BERNARD"}, Clients(f.DGV_ListingLieuLivraison))
         Assert.EndsWith("01000 BOURG EN BRESSE", CStr(f.DGV_ListingLieuLivraison.Rows(0).Cells(2).Value))
-        Assert.Equal("Appeler avant livraison" & vbCrLf & "Grue sur place", listcFichier(2).Livraison_Info1)
+        Assert.Equal("Appeler avant livraison" & vbCrLf & "Grue sur place", listcFichier(2).Livraison_Info)
         ' PVC: 3 complete frames and 5 sashes make 11 places, 2 pallets, and 4 glazings 1 more;
         ' then 1 and 1. Alu: 9 places at eight a pallet make 2, and 8 glazings 1.
         Assert.Equal("Palette Pvc: 5", f.lbl_Palette_Pvc.Text)
